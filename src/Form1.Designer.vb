@@ -179,9 +179,9 @@ Partial Class Form1
         '
         'RateOfSpeechBar
         '
-        Me.RateOfSpeechBar.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "RateOfSpeechPreset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.RateOfSpeechBar.Location = New System.Drawing.Point(1, 45)
         Me.RateOfSpeechBar.Minimum = -10
+        Me.RateOfSpeechBar.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "RateOfSpeechPreset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.RateOfSpeechBar.Name = "RateOfSpeechBar"
         Me.RateOfSpeechBar.Size = New System.Drawing.Size(187, 45)
         Me.RateOfSpeechBar.TabIndex = 10
@@ -261,13 +261,13 @@ Partial Class Form1
         '
         'TimerConstant
         '
-        Me.TimerConstant.DataBindings.Add(New System.Windows.Forms.Binding("SelectedIndex", My.MySettings.Default, "TimerPreset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.TimerConstant.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TimerConstant.Items.Add("05 sec")
         Me.TimerConstant.Items.Add("10 sec")
         Me.TimerConstant.Items.Add("30 sec")
         Me.TimerConstant.Items.Add("60 sec")
         Me.TimerConstant.Items.Add("90 sec")
+        Me.TimerConstant.DataBindings.Add(New System.Windows.Forms.Binding("SelectedIndex", My.MySettings.Default, "TimerPreset", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.TimerConstant.Location = New System.Drawing.Point(358, 15)
         Me.TimerConstant.Name = "TimerConstant"
         Me.TimerConstant.SelectedIndex = 1

@@ -45,11 +45,11 @@ Public Class Form1
         End If
 
         If m.Msg = WM_HOTKEY And m.WParam.ToInt32 = MYKEYID2 Then
-            SaySignalButton_Click("Test", Nothing)
+            SayModeButton_Click("Test", Nothing)
         End If
 
         If m.Msg = WM_HOTKEY And m.WParam.ToInt32 = MYKEYID3 Then
-            SayModeButton_Click("Test", Nothing)
+            SaySignalButton_Click("Test", Nothing)
         End If
 
         ' Pass the message on for default windows processing

@@ -1,0 +1,6 @@
+#!/usr/bin/env bash
+# Builds the project named (src or tests) and puts the native stand-ins beside its assemblies.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build "$1" -nologo -v q
+gcc -shared -fPIC -o "$1/bin/Debug/net48/libuser32.so" stubs/user32/user32.c -lX11 -lpthread
