@@ -315,7 +315,9 @@ Public Class Form1
     End Sub
 
     Private Sub Quit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Quit.Click
-        ' Settings are saved first because End stops the program at once.
+        ' Settings are saved first because End stops the program at once. DomainUpDown has no
+        ' SelectedIndexChanged event, so under Mono its binding never stores the timer choice.
+        My.Settings.TimerPreset = TimerConstant.SelectedIndex
         My.Settings.Save()
         End
     End Sub
