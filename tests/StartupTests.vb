@@ -1,7 +1,9 @@
 Imports System.Windows.Forms
 Imports Xunit
 
+' The radio's port gives the port list a second entry to restore.
 Public Class StartupTests
+    Implements IClassFixture(Of RadioFixture)
 
     <Fact>
     Public Sub StartRestoresEachSavedSetting()

@@ -1,6 +1,3 @@
-Option Strict On
-Option Explicit On
-
 Namespace My
 
     ' The Windows Forms application framework's part of the program: the compiler makes Sub Main,

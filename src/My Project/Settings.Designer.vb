@@ -1,6 +1,3 @@
-Option Strict On
-Option Explicit On
-
 Namespace My
 
     ' The user's settings, kept between runs. Form1 writes them to disk with My.Settings.Save().
