@@ -22,7 +22,8 @@ Public Class StartupTests
         saved.Save()
         saved.Reload()
 
-        Using form As New Awh_Voice.Form1
+        Dim form As New Awh_Voice.Form1
+        Try
             form.Show()
             Application.DoEvents()
             Assert.Equal(lastPort, form.ComPortListBox.SelectedIndex)
@@ -39,7 +40,9 @@ Public Class StartupTests
             Assert.False(form.ModeCheckBox.Checked)
             Assert.True(form.SignalCheckBox.Checked)
             Assert.False(form.HandshakeOnButton.Checked)
-        End Using
-        saved.Reset()
+        Finally
+            ' Closing, not only disposing, lets FormClosing release the hotkeys.
+            form.Close()
+        End Try
     End Sub
 End Class
