@@ -125,7 +125,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Populate the comport listbox
-        For i As Byte = 0 To My.Computer.Ports.SerialPortNames.Count - 1
+        For i As Integer = 0 To My.Computer.Ports.SerialPortNames.Count - 1
             ComPortListBox.Items.Add(My.Computer.Ports.SerialPortNames(i))
         Next i
 
@@ -136,7 +136,7 @@ Public Class Form1
         Next voice
 
         ' Set values to the persistent seetings
-        ComPortListBox.SelectedIndex = My.Settings.ComPortPreset
+        If My.Settings.ComPortPreset < ComPortListBox.Items.Count Then ComPortListBox.SelectedIndex = My.Settings.ComPortPreset
         BaudRateListBox.SelectedItem = My.Settings.BaudRatePreset
         VoxOptions.SelectedIndex = My.Settings.VoicePreset
         If My.Settings.VoiceEngPreset = False Then LangButton2.Checked = True
@@ -207,10 +207,22 @@ Public Class Form1
 
     Private Sub SayFreqButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayFreqButton.Click
         vox.Rate = RateOfSpeech
-        RS232.WriteLine("FA")
-        ' NewLine is ";", so ReadLine returns the reply without its ";" and throws if none arrives
-        ' within ReadTimeout (1 s).
-        Dim strFreq As String = RS232.ReadLine()
+        Dim strFreq As String
+        ' A button, a hotkey and the timed reading's worker take the port in turn, so each reply
+        ' is read by the one that asked. A closed port or a radio that does not answer is reported.
+        Try
+            SyncLock RS232
+                ' A reply that came after its request timed out is dropped, not read as this one's.
+                RS232.DiscardInBuffer()
+                RS232.WriteLine("FA")
+                ' NewLine is ";", so ReadLine returns the reply without its ";" and throws if none
+                ' arrives within ReadTimeout (1 s).
+                strFreq = RS232.ReadLine()
+            End SyncLock
+        Catch ex As Exception
+            MsgBox("RS232 error - " & ex.Message)
+            Exit Sub
+        End Try
         If LangButton1.Checked = True Then
             ' The seven characters from position 3 are spoken. For example, "FA014250000" gives
             ' "0142500". SVSFDefault speaks synchronously, so this returns only after the phrase
@@ -223,8 +235,17 @@ Public Class Form1
 
     Private Sub SaySignalButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaySignalButton.Click
         vox.Rate = RateOfSpeech
-        RS232.WriteLine("RM1")
-        Dim strReadValue As String = RS232.ReadLine()
+        Dim strReadValue As String
+        Try
+            SyncLock RS232
+                RS232.DiscardInBuffer()
+                RS232.WriteLine("RM1")
+                strReadValue = RS232.ReadLine()
+            End SyncLock
+        Catch ex As Exception
+            MsgBox("RS232 error - " & ex.Message)
+            Exit Sub
+        End Try
         Dim strSignal As String
         ' The meter reading is the three characters after the "RM1" prefix, e.g. "RM1120" gives
         ' 120, which is S 9. Val returns 0 for empty or non-numeric text, so that case is spoken
@@ -273,8 +294,17 @@ Public Class Form1
     End Sub
 
     Private Sub SayModeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayModeButton.Click
-        RS232.WriteLine("MD0")
-        Dim x As String = RS232.ReadLine
+        Dim x As String
+        Try
+            SyncLock RS232
+                RS232.DiscardInBuffer()
+                RS232.WriteLine("MD0")
+                x = RS232.ReadLine
+            End SyncLock
+        Catch ex As Exception
+            MsgBox("RS232 error - " & ex.Message)
+            Exit Sub
+        End Try
         Dim strMode As String = ""
 
         ' Only an exact match sets a mode, so any other reply leaves strMode empty and only "Mode,

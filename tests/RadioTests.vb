@@ -24,6 +24,11 @@ Public Class RadioFixture
         File.WriteAllText(panelFile, panel)
     End Sub
 
+    ' Stops ("STOP") or resumes ("CONT") the radio, as a radio that does not answer for a while.
+    Public Sub Signal(ByVal name As String)
+        Process.Start("pkill", "-" & name & " -P " & socat.Id).WaitForExit()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         ' socat ends the radio and removes its link when it is asked to stop.
         Process.Start("kill", CStr(socat.Id)).WaitForExit()
@@ -69,6 +74,27 @@ Public Class RadioTests
         Dim lines() As String = spoken.ToString.Split(New String() {Environment.NewLine}, StringSplitOptions.None)
         spoken.GetStringBuilder.Clear()
         Return lines.Take(lines.Length - 1).ToArray
+    End Function
+
+    ' Runs the action, pressing OK on each message box that it shows, and returns how many it showed.
+    Private Function BoxesShownBy(ByVal action As Action) As Integer
+        Dim boxes As Integer = 0
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                        If Not TypeOf box Is Awh_Voice.Form1 Then
+                                            boxes += 1
+                                            box.Close()
+                                        End If
+                                    Next box
+                                End Sub
+        closer.Start()
+        Try
+            action()
+        Finally
+            closer.Dispose()
+        End Try
+        Return boxes
     End Function
 
     <Fact>
@@ -152,6 +178,51 @@ Public Class RadioTests
         form.Press(10)
         form.Press(11)
         Assert.Equal({"Frequency, 0142500", "Mode, U S B", "Signal, S 9"}, Said())
+    End Sub
+
+    <Fact>
+    Public Sub HotkeyBeforeConnectIsReported()
+        Dim unconnected As New HotkeyForm
+        Try
+            unconnected.Show()
+            Assert.Equal(1, BoxesShownBy(Sub() unconnected.Press(9)))
+            Assert.Empty(Said())
+        Finally
+            unconnected.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SilentRadioIsReportedAndItsLateReplyDropped()
+        radio.Signal("STOP")
+        Try
+            Assert.Equal(1, BoxesShownBy(Sub() form.SayFreqButton.PerformClick()))
+        Finally
+            radio.Signal("CONT")
+        End Try
+        Threading.Thread.Sleep(500)
+        form.SayModeButton.PerformClick()
+        Assert.Equal({"Mode, U S B"}, Said())
+    End Sub
+
+    <Fact>
+    Public Sub HotkeyDuringTimedReadingGetsItsOwnReply()
+        form.RepeatButton.Checked = True
+        form.ModeCheckBox.Checked = False
+        form.SignalCheckBox.Checked = False
+        form.Timer.Interval = 100
+        Dim until As Date = Now.AddSeconds(3)
+        Assert.Equal(0, BoxesShownBy(Sub()
+                                         Do While Now < until
+                                             form.Press(11)
+                                             Application.DoEvents()
+                                         Loop
+                                         form.RepeatButton.Checked = False
+                                         Do While form.BackgroundVoice.IsBusy
+                                             Application.DoEvents()
+                                         Loop
+                                     End Sub))
+        Assert.All(Said.Skip(1), Sub(line) Assert.Contains(line, {"Frequency, 0142500", "Signal, S 9"}))
     End Sub
 
     <Fact>

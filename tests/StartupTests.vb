@@ -45,4 +45,18 @@ Public Class StartupTests
             form.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub StartWithTheSavedPortGoneSelectsNoPort()
+        Awh_Voice.My.MySettings.Default.ComPortPreset = My.Computer.Ports.SerialPortNames.Count
+        Dim form As New Awh_Voice.Form1
+        Try
+            form.Show()
+            Assert.Equal(-1, form.ComPortListBox.SelectedIndex)
+            ' The settings after the port are restored too.
+            Assert.Equal(Awh_Voice.My.MySettings.Default.VoicePreset, form.VoxOptions.SelectedIndex)
+        Finally
+            form.Close()
+        End Try
+    End Sub
 End Class
