@@ -205,24 +205,29 @@ Public Class Form1
         My.Settings.VoicePreset = VoxOptions.SelectedIndex
     End Sub
 
-    Private Sub SayFreqButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayFreqButton.Click
-        vox.Rate = RateOfSpeech
-        Dim strFreq As String
-        ' A button, a hotkey and the timed reading's worker take the port in turn, so each reply
-        ' is read by the one that asked. A closed port or a radio that does not answer is reported.
+    ' Sends a CAT command and returns the radio's reply. A button, a hotkey and the timed reading's
+    ' worker take the port in turn, so each reply is read by the one that asked. A closed port or a
+    ' radio that does not answer is reported, and Nothing is returned.
+    Private Function AskRadio(ByVal command As String) As String
         Try
             SyncLock RS232
                 ' A reply that came after its request timed out is dropped, not read as this one's.
                 RS232.DiscardInBuffer()
-                RS232.WriteLine("FA")
+                RS232.WriteLine(command)
                 ' NewLine is ";", so ReadLine returns the reply without its ";" and throws if none
                 ' arrives within ReadTimeout (1 s).
-                strFreq = RS232.ReadLine()
+                Return RS232.ReadLine()
             End SyncLock
         Catch ex As Exception
             MsgBox("RS232 error - " & ex.Message)
-            Exit Sub
+            Return Nothing
         End Try
+    End Function
+
+    Private Sub SayFreqButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayFreqButton.Click
+        vox.Rate = RateOfSpeech
+        Dim strFreq As String = AskRadio("FA")
+        If strFreq Is Nothing Then Exit Sub
         If LangButton1.Checked = True Then
             ' The seven characters from position 3 are spoken. For example, "FA014250000" gives
             ' "0142500". SVSFDefault speaks synchronously, so this returns only after the phrase
@@ -235,17 +240,8 @@ Public Class Form1
 
     Private Sub SaySignalButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaySignalButton.Click
         vox.Rate = RateOfSpeech
-        Dim strReadValue As String
-        Try
-            SyncLock RS232
-                RS232.DiscardInBuffer()
-                RS232.WriteLine("RM1")
-                strReadValue = RS232.ReadLine()
-            End SyncLock
-        Catch ex As Exception
-            MsgBox("RS232 error - " & ex.Message)
-            Exit Sub
-        End Try
+        Dim strReadValue As String = AskRadio("RM1")
+        If strReadValue Is Nothing Then Exit Sub
         Dim strSignal As String
         ' The meter reading is the three characters after the "RM1" prefix, e.g. "RM1120" gives
         ' 120, which is S 9. Val returns 0 for empty or non-numeric text, so that case is spoken
@@ -294,17 +290,8 @@ Public Class Form1
     End Sub
 
     Private Sub SayModeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayModeButton.Click
-        Dim x As String
-        Try
-            SyncLock RS232
-                RS232.DiscardInBuffer()
-                RS232.WriteLine("MD0")
-                x = RS232.ReadLine
-            End SyncLock
-        Catch ex As Exception
-            MsgBox("RS232 error - " & ex.Message)
-            Exit Sub
-        End Try
+        Dim x As String = AskRadio("MD0")
+        If x Is Nothing Then Exit Sub
         Dim strMode As String = ""
 
         ' Only an exact match sets a mode, so any other reply leaves strMode empty and only "Mode,

@@ -97,6 +97,14 @@ Public Class RadioTests
         Return boxes
     End Function
 
+    ' Turns timed reading off and waits for the round under way to end.
+    Private Sub StopTimedReading()
+        form.RepeatButton.Checked = False
+        Do While form.BackgroundVoice.IsBusy
+            Application.DoEvents()
+        Loop
+    End Sub
+
     <Fact>
     Public Sub ConnectShowsTheRadioAndKeepsItsPort()
         Assert.Equal("ID0251", form.IDLabel.Text)
@@ -217,10 +225,7 @@ Public Class RadioTests
                                              form.Press(11)
                                              Application.DoEvents()
                                          Loop
-                                         form.RepeatButton.Checked = False
-                                         Do While form.BackgroundVoice.IsBusy
-                                             Application.DoEvents()
-                                         Loop
+                                         StopTimedReading()
                                      End Sub))
         Assert.All(Said.Skip(1), Sub(line) Assert.Contains(line, {"Frequency, 0142500", "Signal, S 9"}))
     End Sub
@@ -237,10 +242,7 @@ Public Class RadioTests
         Do Until form.BackgroundVoice.IsBusy
             Application.DoEvents()
         Loop
-        form.RepeatButton.Checked = False
-        Do While form.BackgroundVoice.IsBusy
-            Application.DoEvents()
-        Loop
+        StopTimedReading()
         Assert.False(form.Timer.Enabled)
         Assert.Equal({"Frequency, 0142500", "Signal, S 9"}, Said())
     End Sub
