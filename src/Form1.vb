@@ -183,7 +183,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub SayTest_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayTestButton.Click
+    Private Sub SayTestButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayTestButton.Click
         ' Change the rate of speech to that specified by the trackbar control.
         vox.Rate = RateOfSpeech
         Dim tmpUser As String
