@@ -198,7 +198,7 @@ Public Class Form1
         RateOfSpeech = RateOfSpeechBar.Value
     End Sub
 
-    Private Sub VoxOptions_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VoxOptions.SelectedValueChanged
+    Private Sub VoxOptions_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VoxOptions.SelectedValueChanged
         ' Change the voice based upon the selected value in the combobox control.
         vox.Voice = vox.GetVoices().Item(VoxOptions.SelectedIndex)
         ' The stored index is only saved to disk on connect or quit.
