@@ -290,13 +290,13 @@ Public Class Form1
     End Sub
 
     Private Sub SayModeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayModeButton.Click
-        Dim x As String = AskRadio("MD0")
-        If x Is Nothing Then Exit Sub
+        Dim strReadValue As String = AskRadio("MD0")
+        If strReadValue Is Nothing Then Exit Sub
         Dim strMode As String = ""
 
         ' Only an exact match sets a mode, so any other reply leaves strMode empty and only "Mode,
         ' " is spoken.
-        Select Case x
+        Select Case strReadValue
             Case "MD01"
                 strMode = "L S B"
             Case "MD02"
