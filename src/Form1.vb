@@ -162,7 +162,7 @@ Public Class Form1
 
         'Speak it
         vox.Rate = RateOfSpeech
-        vox.Speak("".ToString, SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        vox.Speak("", SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         If LangButton1.Checked = True Then
             Try
                 vox.Speak("Greetings " & strUser & " from, A, W, H, Voice", SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
@@ -186,10 +186,7 @@ Public Class Form1
     Private Sub SayTestButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SayTestButton.Click
         ' Change the rate of speech to that specified by the trackbar control.
         vox.Rate = RateOfSpeech
-        Dim tmpUser As String
-
-        tmpUser = System.Environment.UserName.ToString
-        SayGreeting(tmpUser)
+        SayGreeting(System.Environment.UserName)
 
     End Sub
 
