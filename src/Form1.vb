@@ -7,12 +7,9 @@ Public Class Form1
     Public WithEvents vox As New SpVoice
     Public RateOfSpeech As Integer = 1
 
-    ' Set keyCodes constants.
+    ' Set keyCodes constants. Each id must be the same in RegisterHotKey, the WParam checks in
+    ' WndProc and UnregisterHotKey.
     Const MYKEYID1 As Integer = 9
-    ''' <summary>
-    ''' Each id must be the same in RegisterHotKey, the WParam checks in WndProc and
-    ''' UnregisterHotKey.
-    ''' </summary>
     Const MYKEYID2 As Integer = 10
     Const MYKEYID3 As Integer = 11
 
