@@ -142,9 +142,9 @@ Public Class Form1
         SetTimerInterval()
 
         ' Register the MYKEYID keys with the various modifiers and key values.
-        RegisterHotKey(Me.Handle, MYKEYID1, MOD_NONE, VK_F1)
         ' The hotkeys have no modifier and are system-wide. F1 to F3 reach this window even when
         ' it is minimised, and other programs lose them until they are unregistered on closing.
+        RegisterHotKey(Me.Handle, MYKEYID1, MOD_NONE, VK_F1)
         RegisterHotKey(Me.Handle, MYKEYID2, MOD_NONE, VK_F2)
         RegisterHotKey(Me.Handle, MYKEYID3, MOD_NONE, VK_F3)
     End Sub
